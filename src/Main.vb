@@ -47,18 +47,13 @@ Public Class Main
     ''' </summary>
     Dim CRC_buffer(12) As Byte
     ''' <summary>
-    ''' Treats CRC_buffer as one 13-byte big-endian register. It is always reloaded from
-    ''' Frame_To_Send bytes 1 to 13, and the two-byte result is left in CRC_buffer(0) and
-    ''' CRC_buffer(1).
+    ''' Treats CRC_buffer as one 13-byte big-endian register, which the caller loads with frame
+    ''' bytes 1 to 13. The two-byte result is left in CRC_buffer(0) and CRC_buffer(1).
     ''' </summary>
     Public Sub CRC_Calcluate()
         Dim MSG As String = String.Empty
         Dim I, j As Int16
         Dim polynominal() As Byte = New Byte(1) {&H80, &H21} '0001000000100001'
-        ' UBound - 1 is 13, so the start byte (0) and end byte (14) are left out.
-        For I = 1 To UBound(Frame_To_Send) - 1
-            CRC_buffer(I - 1) = Frame_To_Send(I)
-        Next
         ' 88 steps = 11 payload bytes × 8 bits. The last two register bytes, zero in the outgoing
         ' frame, end up holding the remainder.
         For I = 0 To 87
@@ -150,7 +145,7 @@ Public Class Main
             CRC_buffer(i - 1) = ReceivedFrame(i)
         Next
         CRC_Calcluate()
-        If Not (CRC_buffer(0) = 0 And CRC_buffer(0) = 0) Then
+        If Not (CRC_buffer(0) = 0 And CRC_buffer(1) = 0) Then
             Is_Good_Frame = False
         End If
         If Not ReceivedFrame(0) = &H2A Then
@@ -308,8 +303,8 @@ Public Class Main
     ''' Runs every 1000 ms once Timer2 hands over: send settings, wait, read the reply.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        ' Static, so it counts failures across ticks. A good reply does not reset it, so the third
-        ' failure in total stops polling.
+        ' Static, so it counts failures across ticks. A reply read without error clears it, so the
+        ' third failure in a row stops polling.
         Static count As UInt16
         Dim MSG As String = String.Empty
         If is_Battery_Charge Then
@@ -324,6 +319,7 @@ Public Class Main
             ' can block up to 3 s more.
             System.Threading.Thread.Sleep(200)
             GetFrame()
+            count = 0
         Catch ex As TimeoutException
             count = count + 1
         Catch ex As IOException
@@ -513,9 +509,12 @@ Public Class Main
             GUI_PV = Math.Round(Voltage_value * 3.2)
         End If
 
-        ' Truncates to four characters rather than rounding: 13.846 shows as "13.8".
+        ' Truncates to four characters rather than rounding: 13.846 shows as "13.8". Shorter
+        ' texts are shown whole.
         If Voltage_value.ToString.Length > 4 Then
             PV_Label.Text = Voltage_value.ToString.Substring(0, 4)
+        Else
+            PV_Label.Text = Voltage_value.ToString
         End If
         If x = 260 Then
             is_refresh = True
@@ -547,6 +546,8 @@ Public Class Main
         GUI_PI = Convert.ToUInt16(Current_value * 7)
         If Current_value.ToString.Length > 4 Then
             PI_Label.Text = Current_value.ToString.Substring(0, 4)
+        Else
+            PI_Label.Text = Current_value.ToString
         End If
         If x = 260 Then
             is_refresh = True
@@ -581,6 +582,8 @@ Public Class Main
         End If
         If Voltage_value.ToString.Length > 4 Then
             BV_Label.Text = Voltage_value.ToString.Substring(0, 4)
+        Else
+            BV_Label.Text = Voltage_value.ToString
         End If
         If x = 260 Then
             is_refresh = True
@@ -612,6 +615,8 @@ Public Class Main
         GUI_BI = Convert.ToUInt16(Current_value * 7)
         If Current_value.ToString.Length > 4 Then
             BI_Label.Text = Current_value.ToString.Substring(0, 4)
+        Else
+            BI_Label.Text = Current_value.ToString
         End If
         If x = 260 Then
             is_refresh = True
