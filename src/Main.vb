@@ -642,12 +642,12 @@ Public Class Main
 
     ''' <summary>
     ''' Writes Config.c as the Config_Template resource followed by an Init_GUI_Parameters function
-    ''' built from the last values CreateFrame computed. Before the first poll those fields are all
-    ''' 0, and later combo box changes show up only after the next tick.
+    ''' built from the Settings tab's values, which CreateFrame computes first.
     ''' </summary>
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Config_Button.Click
         Dim MSG As String = String.Empty
         Dim Const_Config_Text = My.Resources.Config_Template
+        CreateFrame()
         ' Ends in #endif, so the result is valid C only if the template leaves an #if open.
         Dim Init_GUI_Parameters As String = "void Init_GUI_Parameters() " & vbNewLine & _
                                "{ " & vbNewLine & _

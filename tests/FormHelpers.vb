@@ -1,6 +1,7 @@
 Imports System.Collections.Concurrent
 Imports System.IO
 Imports System.IO.Ports
+Imports System.Reflection
 Imports System.Threading
 
 ' One WinForms message loop at a time: the forms' timers run while a test pumps messages.
@@ -39,7 +40,33 @@ Public Module FormHelpers
         Return Function() Answered
     End Function
 
+    ''' <summary>
+    ''' Reports a port through COM_Setting, as the form's COM Settings button opens it.
+    ''' </summary>
+    Public Sub Report(ByVal Form As galdanor.Main, ByVal Port As String)
+        Form.COMSettings_Button.PerformClick()
+        Dim Dialog = galdanor.My.MyProject.Forms.COM_Setting
+        Dialog.Port_ComboBox.Text = Port
+        Dialog.Connect_Button.PerformClick()
+    End Sub
+
     Public ReadOnly Dismiss As Action(Of Form) = Sub(Dialog) Dialog.Close()
+
+    Public Function Press(ByVal Text As String) As Action(Of Form)
+        Return Sub(Dialog) Dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = Text).PerformClick()
+    End Function
+
+    ''' <summary>
+    ''' Answers a FolderBrowserDialog with a folder: sets it on the dialog that owns the form, then
+    ''' presses OK.
+    ''' </summary>
+    Public Function Choose(ByVal Folder As String) As Action(Of Form)
+        Return Sub(Dialog)
+                   Dim Owner = Dialog.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)
+                   CType(Owner.GetValue(Dialog), FolderBrowserDialog).SelectedPath = Folder
+                   Press("OK")(Dialog)
+               End Sub
+    End Function
 End Module
 
 ''' <summary>

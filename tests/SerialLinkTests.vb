@@ -20,18 +20,8 @@ Public Class SerialLinkTests
         Line.Dispose()
     End Sub
 
-    ''' <summary>
-    ''' Reports a port through COM_Setting, as the COM Settings button opens it.
-    ''' </summary>
-    Private Sub Report(ByVal Port As String)
-        Form.COMSettings_Button.PerformClick()
-        Dim Dialog = galdanor.My.MyProject.Forms.COM_Setting
-        Dialog.Port_ComboBox.Text = Port
-        Dialog.Connect_Button.PerformClick()
-    End Sub
-
     Private Sub Connect()
-        Report(Line.Program_Port)
+        Report(Form, Line.Program_Port)
         Pump(Function() Form.Comm_Status_Label.Text = "Hardware Connected")
     End Sub
 
@@ -136,7 +126,7 @@ Public Class SerialLinkTests
     <Fact>
     Public Sub EmptyPortName_Fails()
         Dim Answered = AnswerDialogs(Dismiss)
-        Report("")
+        Report(Form, "")
         Pump(Function() Form.Comm_Status_Label.Text = "Failed")
         Pump(Function() Answered() = 1)
         Assert.True(Form.COMSettings_Button.Enabled)
