@@ -800,7 +800,7 @@ Public Class Main
         ' the log path.
         Dim Dr As String = Environment.CurrentDirectory()
         Dr = Dr & "\MIDAFEN-00120_Firmware"
-        Process.Start("explorer.exe", Dr)
+        Process.Start("explorer.exe", """" & Dr & """")
 
     End Sub
 End Class

@@ -99,9 +99,6 @@ Public Class FileTests
         Finally
             Environment.SetEnvironmentVariable("PATH", Saved)
         End Try
-        ' Mono's command-line parsing drops the backslash before the folder name.
-        Dim Asked = File.ReadAllText(Path.Combine(Folder, "asked"))
-        Assert.StartsWith(Environment.CurrentDirectory, Asked)
-        Assert.EndsWith("MIDAFEN-00120_Firmware", Asked)
+        Assert.Equal(Environment.CurrentDirectory & "\MIDAFEN-00120_Firmware", File.ReadAllText(Path.Combine(Folder, "asked")))
     End Sub
 End Class
