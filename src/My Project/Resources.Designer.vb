@@ -50,6 +50,7 @@ Namespace My.Resources
                 Return CType(ResourceManager.GetObject("TI_platform_bar_red"), Global.System.Drawing.Bitmap)
             End Get
         End Property
+
         Friend ReadOnly Property Config_Template() As String
             Get
                 Return ResourceManager.GetString("Config_Template")
