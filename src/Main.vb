@@ -134,13 +134,16 @@ Public Class Main
     End Sub
 
     ''' <summary>
-    ''' Reads one 15-byte reply and accepts it only if byte 0 is &amp;H2A, byte 14 is &amp;H23 and
-    ''' byte 1 is 1. A rejected frame is dropped quietly: nothing is updated and it is not counted
-    ''' as a failure.
+    ''' Reads one 15-byte reply, in as many reads as it arrives in, and accepts it only if byte 0
+    ''' is &amp;H2A, byte 14 is &amp;H23 and byte 1 is 1. A rejected frame is dropped quietly:
+    ''' nothing is updated and it is not counted as a failure.
     ''' </summary>
     Private Sub GetFrame()
         Dim Is_Good_Frame As Boolean = True
-        SerialPort1.Read(ReceivedFrame, 0, 15)
+        Dim Received As Integer = 0
+        Do While Received < 15
+            Received += SerialPort1.Read(ReceivedFrame, Received, 15 - Received)
+        Loop
         For i = 1 To UBound(ReceivedFrame) - 1
             CRC_buffer(i - 1) = ReceivedFrame(i)
         Next
@@ -223,20 +226,20 @@ Public Class Main
         End If
         ' Sends the list position 0 to 3, not the amps shown, so the item order in Main_Load is
         ' part of the frame format.
-        Load_I_Limit = Load_Limit_ComboBox.SelectedIndex
+        If Load_Limit_ComboBox.SelectedIndex >= 0 Then Load_I_Limit = Load_Limit_ComboBox.SelectedIndex
         If (is_Battery_Charge = True) Then
             GUI_Commands = GUI_Commands Or &HF0
         Else
             GUI_Commands = GUI_Commands And &HF
         End If
-        ' If the text matches no entry, index ends one past the end and the lookup below throws
-        ' IndexOutOfRangeException, which Timer1_Tick does not catch.
+        ' If the text matches no entry, such as one still being typed, index ends one past the end
+        ' and the value already set is kept; so is the limit while no list item is selected.
         For index = 0 To UBound(Bat_Const_I_Send_GUI)
             If Bat_Const_I_Send_GUI(index).ToString = Const_I_ComboBox.Text Then
                 Exit For
             End If
         Next
-        Bat_Const_I = Bat_Const_I_ComboBox_Items(index)
+        If index <= UBound(Bat_Const_I_Send_GUI) Then Bat_Const_I = Bat_Const_I_ComboBox_Items(index)
         If (RadioButton_12v.Checked = True) Then
             ' Only the low byte is sent; 15 and 240 both fit.
             System_Voltage = 15
@@ -245,13 +248,13 @@ Public Class Main
                     Exit For
                 End If
             Next
-            Bat_Const_V = Bat_Const_Voltages(index)
+            If index <= UBound(Bat_V_for_Settings) Then Bat_Const_V = Bat_Const_Voltages(index)
             For index = 0 To UBound(Bat_V_for_Settings)
                 If Bat_V_for_Settings(index).ToString = Float_V_ComboBox.Text Then
                     Exit For
                 End If
             Next
-            Float_V = Bat_Const_Voltages(index)
+            If index <= UBound(Bat_V_for_Settings) Then Float_V = Bat_Const_Voltages(index)
 
         Else '24 V
             System_Voltage = 240
@@ -260,13 +263,13 @@ Public Class Main
                     Exit For
                 End If
             Next
-            Bat_Const_V = Bat_Const_Voltages_24(index)
+            If index <= UBound(Bat_V_for_Settings_24) Then Bat_Const_V = Bat_Const_Voltages_24(index)
             For index = 0 To UBound(Bat_V_for_Settings_24)
                 If Bat_V_for_Settings_24(index).ToString = Float_V_ComboBox.Text Then
                     Exit For
                 End If
             Next
-            Float_V = Bat_Const_Voltages_24(index)
+            If index <= UBound(Bat_V_for_Settings_24) Then Float_V = Bat_Const_Voltages_24(index)
         End If
         GUI_CRC = 0
         Frame_To_Send(0) = &H42
@@ -315,7 +318,7 @@ Public Class Main
         Try
             CreateFrame()
             SendFrame()
-            ' Blocks the UI thread for 200 ms to give the board time to reply. The read after it
+            ' Blocks the UI thread for 200 ms to give the board time to reply. Each read after it
             ' can block up to 3 s more.
             System.Threading.Thread.Sleep(200)
             GetFrame()
@@ -437,10 +440,9 @@ Public Class Main
             ' The file name is fixed, and this constructor overwrites any earlier log in the
             ' folder.
             File_Writter = New StreamWriter(str & ".txt")
-            ' TimeValue sets the date part to the first day of year 1. Substring(8) assumes the
-            ' culture prints that date in eight characters and keeps only the time after it.
-            File_Writter.Write("Date :  " & DateValue(Now).ToString.Substring(0, 8) & _
-                               vbTab & "Time :  " & TimeValue(Now).ToString.Substring(8) & vbNewLine)
+            File_Writter.AutoFlush = True
+            File_Writter.Write("Date :  " & DateValue(Now).ToShortDateString & _
+                               vbTab & "Time :  " & TimeValue(Now).ToLongTimeString & vbNewLine)
             File_Writter.Write("Time" & vbTab & vbTab & "Panel_Voltage" & vbTab & "Panel_Current" & vbTab & _
                                "Battery_Voltage" & vbTab & "Battery_Current" & vbNewLine)
             ' Any other text leaves Interval unchanged. The designer sets none, so the Timer
@@ -462,7 +464,8 @@ Public Class Main
             Logging_Timer.Enabled = False
             Logging_Timer.Stop()
             is_lOG = False
-            ' Lines reach the disk only when flushed; Close writes out what is still buffered.
+            ' AutoFlush has put each line on the disk as it was written, so closing the window
+            ' while logging loses none.
             File_Writter.Close()
         End If
 
@@ -523,9 +526,11 @@ Public Class Main
             x = x + 2
         End If
         If is_refresh Then
+            gr_Pan_V.Dispose()
             bmPV = New System.Drawing.Bitmap(280, 160)
             gr_Pan_V = Graphics.FromImage(bmPV)
             gr_Pan_V.DrawImageUnscaled(Pan_V_PicBox.Image, -2, 0)
+            Pan_V_PicBox.Image.Dispose()
         End If
         ' Values above full scale give a negative y and are clipped at the top.
         gr_Pan_V.DrawLine(System.Drawing.Pens.Red, x, 160 - pre_point, x + 2, 160 - GUI_PV)
@@ -556,9 +561,11 @@ Public Class Main
             x = x + 2
         End If
         If is_refresh Then
+            gr_Pan_I.Dispose()
             bmPI = New System.Drawing.Bitmap(280, 140)
             gr_Pan_I = Graphics.FromImage(bmPI)
             gr_Pan_I.DrawImageUnscaled(Pan_I_PicBox.Image, -2, 0)
+            Pan_I_PicBox.Image.Dispose()
         End If
         gr_Pan_I.DrawLine(System.Drawing.Pens.Red, x, 140 - pre_point, x + 2, 140 - GUI_PI)
         pre_point = GUI_PI
@@ -592,9 +599,11 @@ Public Class Main
             x = x + 2
         End If
         If is_refresh Then
+            gr_Bat_V.Dispose()
             bmBV = New System.Drawing.Bitmap(280, 160)
             gr_Bat_V = Graphics.FromImage(bmBV)
             gr_Bat_V.DrawImageUnscaled(Bat_V_PicBox.Image, -2, 0)
+            Bat_V_PicBox.Image.Dispose()
         End If
         gr_Bat_V.DrawLine(System.Drawing.Pens.Red, x, 160 - pre_point, x + 2, 160 - GUI_BV)
         pre_point = GUI_BV
@@ -625,9 +634,11 @@ Public Class Main
             x = x + 2
         End If
         If is_refresh Then
+            gr_Bat_I.Dispose()
             bmBI = New System.Drawing.Bitmap(280, 140)
             gr_Bat_I = Graphics.FromImage(bmBI)
             gr_Bat_I.DrawImageUnscaled(Bat_I_PicBox.Image, -2, 0)
+            Bat_I_PicBox.Image.Dispose()
         End If
         gr_Bat_I.DrawLine(System.Drawing.Pens.Red, x, 140 - pre_point, x + 2, 140 - GUI_BI)
         pre_point = GUI_BI
@@ -669,6 +680,8 @@ Public Class Main
             Using Browser As New FolderBrowserDialog
                 If Browser.ShowDialog = Windows.Forms.DialogResult.OK Then
                     MSG = Browser.SelectedPath.ToString
+                Else
+                    Exit Sub
                 End If
             End Using
             Dim fileStr As String = "Config"
@@ -740,7 +753,7 @@ Public Class Main
         If Battery_Under_Voltage_Flag Then
             File_Writter.Write(vbNewLine & "---------------------------------------------------------------------------" & vbNewLine & "Battery Under Voltage detected !" & vbNewLine)
         End If
-        Read = TimeValue(Now).ToString.Substring(8) & vbTab
+        Read = TimeValue(Now).ToLongTimeString & vbTab
         voltage = Panel_Voltage * 0.046
         If voltage.ToString.Length > 4 Then
             Read = Read & voltage.ToString.Substring(0, 4) & vbTab

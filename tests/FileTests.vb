@@ -28,6 +28,8 @@ Public Class FileTests
 
     <Fact>
     Public Sub Logging_WritesHeaderAndReplyValuesEachSecond_AndOverloadLines()
+        Dim LogFile = Path.Combine(Folder, "MIDAFEN-00120 Log File.txt")
+        Dim Values = "16.7" & vbTab & vbTab & "0" & vbTab & vbTab & "13.8" & vbTab & vbTab & "0" & vbCrLf
         Using Line As New SerialLine()
             AnswerDialogs(Choose(Folder))
             Form.Button1.PerformClick()
@@ -43,12 +45,15 @@ Public Class FileTests
             Dim Target = Line.Frames.Count + 1
             Pump(Function() Line.Frames.Count = Target)
             Wait(1.5)
+            ' Each line is on the disk while logging goes on, as when the window is closed.
+            Using Reader As New StreamReader(New FileStream(LogFile, FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
+                Assert.EndsWith(Values, Reader.ReadToEnd())
+            End Using
             Form.Log_Button.PerformClick()
         End Using
-        Dim Log = File.ReadAllText(Path.Combine(Folder, "MIDAFEN-00120 Log File.txt"))
+        Dim Log = File.ReadAllText(LogFile)
         Assert.StartsWith("Date :  ", Log)
         Assert.Contains("Time" & vbTab & vbTab & "Panel_Voltage" & vbTab & "Panel_Current" & vbTab & "Battery_Voltage" & vbTab & "Battery_Current" & vbCrLf, Log)
-        Dim Values = "16.7" & vbTab & vbTab & "0" & vbTab & vbTab & "13.8" & vbTab & vbTab & "0" & vbCrLf
         Dim Overload = Log.IndexOf("Overload detected !" & vbCrLf & vbCrLf & "----")
         Assert.InRange(Log.IndexOf(Values), 0, Overload)
         Assert.Contains("Battery Under Voltage detected !" & vbCrLf, Log)
@@ -64,6 +69,12 @@ Public Class FileTests
         Form.Const_V_ComboBox.Text = "14.4"
         Form.Float_V_ComboBox.Text = "13.6"
         Form.Load_Limit_ComboBox.SelectedIndex = 3
+        ' Cancelling the folder choice, after declining the replace, writes nothing.
+        Dim Cancelled = AnswerDialogs(Choose(Folder), Press("Cancel"), Press("Cancel"))
+        Form.Config_Button.PerformClick()
+        Assert.Equal(3, Cancelled())
+        Assert.Equal("old", File.ReadAllText(Config))
+        Assert.False(Form.config_status_label.Visible)
         Dim AtCancel As String = Nothing
         Dim Answered = AnswerDialogs(Choose(Folder), Press("Cancel"),
                                      Sub(Dialog)

@@ -71,7 +71,8 @@ End Module
 
 ''' <summary>
 ''' The board's end of a socat pseudo-terminal pair. A background thread reads each settings
-''' frame that the program sends and writes what Responder makes of it (Nothing: no reply).
+''' frame that the program sends and writes what Responder makes of it (Nothing: no reply), its
+''' first Split bytes 400 ms before the rest.
 ''' </summary>
 Public Class SerialLine
     Implements IDisposable
@@ -79,6 +80,7 @@ Public Class SerialLine
     Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
     Public ReadOnly Frames As New ConcurrentQueue(Of Byte())
     Public Responder As Func(Of Byte(), Byte()) = AddressOf Board.Answer
+    Public Split As Integer = 15
     Private ReadOnly Socat As Process
     Private ReadOnly Port As SerialPort
     Private Stopped As Boolean = False
@@ -110,7 +112,11 @@ Public Class SerialLine
             End Try
             If Count = 15 Then
                 Dim Reply As Byte() = Responder(Frame)
-                If Reply IsNot Nothing Then Port.Write(Reply, 0, 15)
+                If Reply IsNot Nothing Then
+                    Port.Write(Reply, 0, Split)
+                    If Split < 15 Then Thread.Sleep(400)
+                    Port.Write(Reply, Split, 15 - Split)
+                End If
                 Frames.Enqueue(Frame.Clone())
                 Count = 0
             End If

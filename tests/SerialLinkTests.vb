@@ -53,6 +53,11 @@ Public Class SerialLinkTests
         Assert.Equal({Red, Green, Green, Green}, Leds())
         Assert.Equal("Hardware Connected", Form.Comm_Status_Label.Text)
         Assert.False(Form.COMSettings_Button.Enabled)
+        ' A reply that arrives in two parts, here for charging on, is read whole.
+        Line.Split = 7
+        Form.CheckBox1.Checked = True
+        Poll()
+        Assert.Equal({"16.9", "5.11", "13.9", "5.12"}, Values())
     End Sub
 
     <Fact>
@@ -72,6 +77,29 @@ Public Class SerialLinkTests
         Assert.Equal("F0-0F", BitConverter.ToString(Poll(), 10, 2))
         Assert.Equal({"30.2", "0", "27.2", "0"}, Values())
         Assert.Equal({Red, Red, Red, LightGreen}, Leds())
+        ' Texts typed that match no list item keep the values last sent. Typing also clears the
+        ' list selection.
+        Dim Sent = BitConverter.ToString(Line.Frames.Last(), 2, 8)
+        Form.Const_I_ComboBox.Text = "1"
+        Form.Const_V_ComboBox.Text = "27"
+        Form.Float_V_ComboBox.Text = "28.5"
+        Form.Load_Limit_ComboBox.SelectedIndex = -1
+        Form.Load_Limit_ComboBox.Text = "7"
+        Assert.Equal(Sent, BitConverter.ToString(Poll(), 2, 8))
+    End Sub
+
+    <Fact>
+    Public Sub Plots_ReleaseEachOldImageOnceScrolling()
+        Connect()
+        ' Polls faster; an interval shorter than a tick's 200 ms would keep DoEvents from returning.
+        Form.Timer1.Interval = 250
+        Pump(Function() Line.Frames.Count >= 131, 90)
+        Dim Old = {Form.Pan_V_PicBox, Form.Pan_I_PicBox, Form.Bat_V_PicBox, Form.Bat_I_PicBox}.Select(Function(Box) Box.Image).ToArray()
+        Poll()
+        ' A disposed image throws on Width.
+        For Each Image In Old
+            Assert.Throws(Of ArgumentException)(Function() Image.Width)
+        Next
     End Sub
 
     ''' <summary>
