@@ -16,7 +16,7 @@ Public Class Main
     Dim bmPI As New System.Drawing.Bitmap(280, 140)
     Dim bmBV As New System.Drawing.Bitmap(280, 160)
     Dim bmBI As New System.Drawing.Bitmap(280, 140)
-    Dim File_Writter As StreamWriter
+    Dim File_Writer As StreamWriter
     Dim is_lOG As Boolean = False 'to show whether logging is started or not
     Dim Panel_Voltage As UInt16
     Dim Panel_Current As UInt16
@@ -50,18 +50,18 @@ Public Class Main
     ''' Treats CRC_buffer as one 13-byte big-endian register, which the caller loads with frame
     ''' bytes 1 to 13. The two-byte result is left in CRC_buffer(0) and CRC_buffer(1).
     ''' </summary>
-    Public Sub CRC_Calcluate()
+    Public Sub CRC_Calculate()
         Dim MSG As String = String.Empty
         Dim I, j As Int16
-        Dim polynominal() As Byte = New Byte(1) {&H80, &H21} '0001000000100001'
+        Dim polynomial() As Byte = New Byte(1) {&H80, &H21} '0001000000100001'
         ' 88 steps = 11 payload bytes × 8 bits. The last two register bytes, zero in the outgoing
         ' frame, end up holding the remainder.
         For I = 0 To 87
             ' The test comes before the shift, so the polynomial is applied while the top bit is
             ' still in byte 0.
             If (CRC_buffer(0) And &H80) = &H80 Then 'if MSb is '1
-                CRC_buffer(0) = CRC_buffer(0) Xor polynominal(0)
-                CRC_buffer(1) = CRC_buffer(1) Xor polynominal(1)
+                CRC_buffer(0) = CRC_buffer(0) Xor polynomial(0)
+                CRC_buffer(1) = CRC_buffer(1) Xor polynomial(1)
             End If
             For j = 0 To 12 'shifting Frame_buffer to left by 1
                 ' Shifting a Byte drops the bit moved out of the top, so nothing overflows.
@@ -147,7 +147,7 @@ Public Class Main
         For i = 1 To UBound(ReceivedFrame) - 1
             CRC_buffer(i - 1) = ReceivedFrame(i)
         Next
-        CRC_Calcluate()
+        CRC_Calculate()
         If Not (CRC_buffer(0) = 0 And CRC_buffer(1) = 0) Then
             Is_Good_Frame = False
         End If
@@ -291,7 +291,7 @@ Public Class Main
         For index = 1 To UBound(Frame_To_Send) - 1
             CRC_buffer(index - 1) = Frame_To_Send(index)
         Next
-        CRC_Calcluate()
+        CRC_Calculate()
         Frame_To_Send(12) = CRC_buffer(0)
         Frame_To_Send(13) = CRC_buffer(1)
     End Sub
@@ -439,11 +439,11 @@ Public Class Main
             str = str & "\" & fileStr
             ' The file name is fixed, and this constructor overwrites any earlier log in the
             ' folder.
-            File_Writter = New StreamWriter(str & ".txt")
-            File_Writter.AutoFlush = True
-            File_Writter.Write("Date :  " & DateValue(Now).ToShortDateString & _
+            File_Writer = New StreamWriter(str & ".txt")
+            File_Writer.AutoFlush = True
+            File_Writer.Write("Date :  " & DateValue(Now).ToShortDateString & _
                                vbTab & "Time :  " & TimeValue(Now).ToLongTimeString & vbNewLine)
-            File_Writter.Write("Time" & vbTab & vbTab & "Panel_Voltage" & vbTab & "Panel_Current" & vbTab & _
+            File_Writer.Write("Time" & vbTab & vbTab & "Panel_Voltage" & vbTab & "Panel_Current" & vbTab & _
                                "Battery_Voltage" & vbTab & "Battery_Current" & vbNewLine)
             ' Any other text leaves Interval unchanged. The designer sets none, so the Timer
             ' default of 100 ms applies.
@@ -466,7 +466,7 @@ Public Class Main
             is_lOG = False
             ' AutoFlush has put each line on the disk as it was written, so closing the window
             ' while logging loses none.
-            File_Writter.Close()
+            File_Writer.Close()
         End If
 
     End Sub
@@ -670,13 +670,13 @@ Public Class Main
                                "   Load_I_Limit = " & Load_I_Limit & ";" & vbNewLine & _
                                "} " & vbNewLine & _
                                " #endif"
-        Dim Writter As StreamWriter
+        Dim Writer As StreamWriter
         Dim Option_Ok As MsgBoxResult
-        Dim Is_prv_configfile_exit As Boolean = False
+        Dim Is_prv_configfile_exist As Boolean = False
         ' Asks again for a folder while the user declines to replace an existing Config.c. A
         ' folder without one, or accepting the replace, ends the loop.
         Do
-            Is_prv_configfile_exit = False
+            Is_prv_configfile_exist = False
             Using Browser As New FolderBrowserDialog
                 If Browser.ShowDialog = Windows.Forms.DialogResult.OK Then
                     MSG = Browser.SelectedPath.ToString
@@ -687,20 +687,20 @@ Public Class Main
             Dim fileStr As String = "Config"
             MSG = MSG & "\" & fileStr
             If File.Exists(MSG & ".c") Then
-                Is_prv_configfile_exit = True
+                Is_prv_configfile_exist = True
                 Option_Ok = MsgBox("There is one file named Config in this folder" & vbNewLine & "Do you want to replace ?", MsgBoxStyle.OkCancel, "Warning !")
             End If
-            If (Option_Ok = MsgBoxResult.Ok) And Is_prv_configfile_exit Then
+            If (Option_Ok = MsgBoxResult.Ok) And Is_prv_configfile_exist Then
                 File.Delete(MSG & ".c")
                 Exit Do
             End If
-        Loop While (Option_Ok = MsgBoxResult.Cancel) And Is_prv_configfile_exit
+        Loop While (Option_Ok = MsgBoxResult.Cancel) And Is_prv_configfile_exist
         config_status_label.Visible = True
         ' When replacing, the file was deleted just before, so AppendText starts a new file.
-        Writter = File.AppendText(MSG & ".c")
-        Writter.Write(Const_Config_Text.ToString())
-        Writter.Write(Init_GUI_Parameters)
-        Writter.Close()
+        Writer = File.AppendText(MSG & ".c")
+        Writer.Write(Const_Config_Text.ToString())
+        Writer.Write(Init_GUI_Parameters)
+        Writer.Close()
     End Sub
 
     ''' <summary>
@@ -748,10 +748,10 @@ Public Class Main
         Dim voltage As Double
         If Overload_Flag Then
             ' Written on every tick while the flag is set, before that tick's reading.
-            File_Writter.Write(vbNewLine & "---------------------------------------------------------------------------" & vbNewLine & "Overload detected !" & vbNewLine)
+            File_Writer.Write(vbNewLine & "---------------------------------------------------------------------------" & vbNewLine & "Overload detected !" & vbNewLine)
         End If
         If Battery_Under_Voltage_Flag Then
-            File_Writter.Write(vbNewLine & "---------------------------------------------------------------------------" & vbNewLine & "Battery Under Voltage detected !" & vbNewLine)
+            File_Writer.Write(vbNewLine & "---------------------------------------------------------------------------" & vbNewLine & "Battery Under Voltage detected !" & vbNewLine)
         End If
         Read = TimeValue(Now).ToLongTimeString & vbTab
         voltage = Panel_Voltage * 0.046
@@ -781,7 +781,7 @@ Public Class Main
         Else
             Read = Read & vbTab & BI_Val.ToString & vbNewLine
         End If
-        File_Writter.Write(Read)
+        File_Writer.Write(Read)
     End Sub
 
     Private Sub Load_Limit_ComboBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Load_Limit_ComboBox.SelectedIndexChanged
