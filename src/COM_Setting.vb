@@ -1,7 +1,7 @@
 Imports System.IO.Ports
 ''' <summary>
-''' Asks for the board's serial port and reports it to Main, whose Timer2_Tick connects or shows
-''' the failure.
+''' Asks for the board's serial port and reports it to Main, whose Detection_Timer_Tick connects or
+''' shows the failure.
 ''' </summary>
 Public Class COM_Setting
     Private Sub COM_Setting_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -25,8 +25,9 @@ Public Class COM_Setting
         Main.Detected_Port = Port_ComboBox.Text
         Main.is_Port_Detected = is_Opened
         Main.is_port_checking_done = True
-        ' Timer2 stops itself after reporting a failure, so it is started again for this report.
-        Main.Timer2.Start()
+        ' Detection_Timer stops itself after reporting a failure, so it is started again for this
+        ' report.
+        Main.Detection_Timer.Start()
         Close()
     End Sub
 End Class

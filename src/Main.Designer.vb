@@ -25,7 +25,7 @@ Partial Class Main
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Main))
         Me.SerialPort1 = New System.IO.Ports.SerialPort(Me.components)
-        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.Polling_Timer = New System.Windows.Forms.Timer(Me.components)
         Me.Label8 = New System.Windows.Forms.Label()
         Me.Comm_Status_Label = New System.Windows.Forms.Label()
         Me.Label6 = New System.Windows.Forms.Label()
@@ -34,7 +34,7 @@ Partial Class Main
         Me.TabPage1 = New System.Windows.Forms.TabPage()
         Me.Label30 = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()
-        Me.CheckBox1 = New System.Windows.Forms.CheckBox()
+        Me.ChargeCheckBox = New System.Windows.Forms.CheckBox()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.LoadCheckBox = New System.Windows.Forms.CheckBox()
         Me.Label2 = New System.Windows.Forms.Label()
@@ -97,7 +97,7 @@ Partial Class Main
         Me.File_Path_TextBox = New System.Windows.Forms.TextBox()
         Me.Label11 = New System.Windows.Forms.Label()
         Me.Label10 = New System.Windows.Forms.Label()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.File_Path_Button = New System.Windows.Forms.Button()
         Me.TabPage4 = New System.Windows.Forms.TabPage()
         Me.SupportText = New System.Windows.Forms.TextBox()
         Me.SourceText = New System.Windows.Forms.TextBox()
@@ -111,7 +111,7 @@ Partial Class Main
         Me.Bat_UV_PicBox = New System.Windows.Forms.PictureBox()
         Me.Overload_PicBox = New System.Windows.Forms.PictureBox()
         Me.ChargingPicBox = New System.Windows.Forms.PictureBox()
-        Me.Timer2 = New System.Windows.Forms.Timer(Me.components)
+        Me.Detection_Timer = New System.Windows.Forms.Timer(Me.components)
         Me.Logging_Timer = New System.Windows.Forms.Timer(Me.components)
         Me.Logo_PicBox = New System.Windows.Forms.PictureBox()
         Me.Title = New System.Windows.Forms.TextBox()
@@ -141,9 +141,9 @@ Partial Class Main
         'SerialPort1
         '
         '
-        'Timer1
+        'Polling_Timer
         '
-        Me.Timer1.Interval = 1000
+        Me.Polling_Timer.Interval = 1000
         '
         'Label8
         '
@@ -204,7 +204,7 @@ Partial Class Main
         Me.TabPage1.BackColor = System.Drawing.Color.WhiteSmoke
         Me.TabPage1.Controls.Add(Me.Label30)
         Me.TabPage1.Controls.Add(Me.Label4)
-        Me.TabPage1.Controls.Add(Me.CheckBox1)
+        Me.TabPage1.Controls.Add(Me.ChargeCheckBox)
         Me.TabPage1.Controls.Add(Me.Label3)
         Me.TabPage1.Controls.Add(Me.LoadCheckBox)
         Me.TabPage1.Controls.Add(Me.Label2)
@@ -242,15 +242,15 @@ Partial Class Main
         Me.Label4.TabIndex = 9
         Me.Label4.Text = "Boost Voltage ( V ) :"
         '
-        'CheckBox1
+        'ChargeCheckBox
         '
-        Me.CheckBox1.AutoSize = True
-        Me.CheckBox1.Location = New System.Drawing.Point(39, 384)
-        Me.CheckBox1.Name = "CheckBox1"
-        Me.CheckBox1.Size = New System.Drawing.Size(125, 22)
-        Me.CheckBox1.TabIndex = 6
-        Me.CheckBox1.Text = "Charge Battery"
-        Me.CheckBox1.UseVisualStyleBackColor = True
+        Me.ChargeCheckBox.AutoSize = True
+        Me.ChargeCheckBox.Location = New System.Drawing.Point(39, 384)
+        Me.ChargeCheckBox.Name = "ChargeCheckBox"
+        Me.ChargeCheckBox.Size = New System.Drawing.Size(125, 22)
+        Me.ChargeCheckBox.TabIndex = 6
+        Me.ChargeCheckBox.Text = "Charge Battery"
+        Me.ChargeCheckBox.UseVisualStyleBackColor = True
         '
         'Label3
         '
@@ -770,7 +770,7 @@ Partial Class Main
         Me.TabPage3.Controls.Add(Me.File_Path_TextBox)
         Me.TabPage3.Controls.Add(Me.Label11)
         Me.TabPage3.Controls.Add(Me.Label10)
-        Me.TabPage3.Controls.Add(Me.Button1)
+        Me.TabPage3.Controls.Add(Me.File_Path_Button)
         Me.TabPage3.Location = New System.Drawing.Point(4, 24)
         Me.TabPage3.Name = "TabPage3"
         Me.TabPage3.Padding = New System.Windows.Forms.Padding(3)
@@ -870,14 +870,14 @@ Partial Class Main
         Me.Label10.TabIndex = 1
         Me.Label10.Text = "Log File :"
         '
-        'Button1
+        'File_Path_Button
         '
-        Me.Button1.Location = New System.Drawing.Point(449, 57)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(75, 23)
-        Me.Button1.TabIndex = 0
-        Me.Button1.Text = "Change "
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.File_Path_Button.Location = New System.Drawing.Point(449, 57)
+        Me.File_Path_Button.Name = "File_Path_Button"
+        Me.File_Path_Button.Size = New System.Drawing.Size(75, 23)
+        Me.File_Path_Button.TabIndex = 0
+        Me.File_Path_Button.Text = "Change "
+        Me.File_Path_Button.UseVisualStyleBackColor = True
         '
         'TabPage4
         '
@@ -1050,9 +1050,9 @@ Partial Class Main
         Me.ChargingPicBox.TabIndex = 4
         Me.ChargingPicBox.TabStop = False
         '
-        'Timer2
+        'Detection_Timer
         '
-        Me.Timer2.Interval = 500
+        Me.Detection_Timer.Interval = 500
         '
         'Logging_Timer
         '
@@ -1130,7 +1130,7 @@ Partial Class Main
     End Sub
 
     Friend WithEvents SerialPort1 As System.IO.Ports.SerialPort
-    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents Polling_Timer As System.Windows.Forms.Timer
     Friend WithEvents Communication_PicBox As System.Windows.Forms.PictureBox
     Friend WithEvents Bat_UV_PicBox As System.Windows.Forms.PictureBox
     Friend WithEvents Overload_PicBox As System.Windows.Forms.PictureBox
@@ -1143,7 +1143,7 @@ Partial Class Main
     Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
     Friend WithEvents COMSettings_Button As System.Windows.Forms.Button
     Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChargeCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents LoadCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
@@ -1176,11 +1176,11 @@ Partial Class Main
     Friend WithEvents File_Path_TextBox As System.Windows.Forms.TextBox
     Friend WithEvents Label11 As System.Windows.Forms.Label
     Friend WithEvents Label10 As System.Windows.Forms.Label
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents File_Path_Button As System.Windows.Forms.Button
     Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
     Friend WithEvents Config_Button As System.Windows.Forms.Button
     Friend WithEvents Label19 As System.Windows.Forms.Label
-    Friend WithEvents Timer2 As System.Windows.Forms.Timer
+    Friend WithEvents Detection_Timer As System.Windows.Forms.Timer
     Friend WithEvents PV_Label2 As System.Windows.Forms.Label
     Friend WithEvents PV_Label3 As System.Windows.Forms.Label
     Friend WithEvents PV_Label4 As System.Windows.Forms.Label

@@ -3,7 +3,7 @@ Imports System.IO.Ports
 Public Class Main
     Dim myPort As New SerialPort()
     ''' <summary>
-    ''' Public so they can be set from outside this form. Timer2_Tick polls them.
+    ''' Public so they can be set from outside this form. Detection_Timer_Tick polls them.
     ''' </summary>
     Public is_port_checking_done As Boolean = False
     Public Detected_Port As String
@@ -79,7 +79,7 @@ Public Class Main
     ''' <summary>
     ''' PortName cannot be changed while the port is open, hence the close first. Settings are 9600
     ''' baud, 8 data bits, no parity, one stop bit. Reads and writes give up after 3 s with a
-    ''' TimeoutException, which Timer1_Tick counts.
+    ''' TimeoutException, which Polling_Timer_Tick counts.
     ''' </summary>
     Public Sub ConfigurePort()
         If SerialPort1.IsOpen = True Then
@@ -128,9 +128,9 @@ Public Class Main
         Logging_Timer.Enabled = False
         Comm_Status_Label.Text = "Hardware Not Connected"
         is_Port_Detected = False
-        ' Starts the 500 ms detection blink. Timer2_Tick hands over to Timer1 once detection is
-        ' done.
-        Timer2.Enabled = True
+        ' Starts the 500 ms detection blink. Detection_Timer_Tick hands over to Polling_Timer once
+        ' detection is done.
+        Detection_Timer.Enabled = True
     End Sub
 
     ''' <summary>
@@ -303,9 +303,9 @@ Public Class Main
     End Sub
 
     ''' <summary>
-    ''' Runs every 1000 ms once Timer2 hands over: send settings, wait, read the reply.
+    ''' Runs every 1000 ms once Detection_Timer hands over: send settings, wait, read the reply.
     ''' </summary>
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+    Private Sub Polling_Timer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Polling_Timer.Tick
         ' Static, so it counts failures across ticks. A reply read without error clears it, so the
         ' third failure in a row stops polling.
         Static count As UInt16
@@ -330,21 +330,21 @@ Public Class Main
         End Try
         If count = 3 Then
             count = 0
-            Timer1.Stop()
+            Polling_Timer.Stop()
             Comm_Status_Label.Text = "Failed"
             MsgBox("Connection Failed !" & vbCrLf & "Please check the connection and Retry ", MsgBoxStyle.OkCancel)
             COMSettings_Button.Enabled = True
-            ' Clearing these sends Timer2_Tick back to blinking until detection is reported again,
-            ' and makes it reopen the port.
+            ' Clearing these sends Detection_Timer_Tick back to blinking until detection is reported
+            ' again, and makes it reopen the port.
             is_port_checking_done = False
             is_Port_Detected = False
             isPortConfigured = False
-            Timer2.Start()
+            Detection_Timer.Start()
 
         End If
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadCheckBox.CheckedChanged
+    Private Sub LoadCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadCheckBox.CheckedChanged
         If LoadCheckBox.Checked Then
             is_LOAD_ON = True
         Else
@@ -352,8 +352,8 @@ Public Class Main
         End If
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
-        If CheckBox1.Checked Then
+    Private Sub ChargeCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChargeCheckBox.CheckedChanged
+        If ChargeCheckBox.Checked Then
             is_Battery_Charge = True
         Else
             is_Battery_Charge = False
@@ -364,7 +364,7 @@ Public Class Main
     ''' Only the newly checked button fills the lists; the one being unchecked also fires but does
     ''' nothing. Axis labels here are 0 to 25 V for the panel and 0 to 15 V for the battery.
     ''' </summary>
-    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton_12v.CheckedChanged
+    Private Sub RadioButton_12v_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton_12v.CheckedChanged
         Dim Bat_V_for_Settings As Array = {"13.6", "13.7", "13.8", "13.9", "14.0", "14.1", "14.2", "14.3", "14.4"} '12 V
         If RadioButton_12v.Checked = True Then
             Const_V_ComboBox.Text = "14.2" 'Initial display
@@ -394,7 +394,7 @@ Public Class Main
     ''' Axis labels are 0 to 50 V for the panel and 0 to 25 V for the battery, matching the pixel
     ''' scales in Plot_PV and Plot_BV.
     ''' </summary>
-    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton_24v.CheckedChanged
+    Private Sub RadioButton_24v_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton_24v.CheckedChanged
         Dim Bat_V_for_Settings_24 As Array = {"27.2", "27.3", "27.4", "27.5", "27.6", "27.7", "27.8", "27.9", "28.0", "28.1", "28.2", "28.3", "28.4"} '24 V
         If RadioButton_24v.Checked = True Then
             Const_V_ComboBox.Text = 27.2 'Initial display
@@ -421,7 +421,7 @@ Public Class Main
         End If
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub File_Path_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles File_Path_Button.Click
         Using Browser As New FolderBrowserDialog
             If Browser.ShowDialog = Windows.Forms.DialogResult.OK Then
                 File_Path_TextBox.Text = Browser.SelectedPath.ToString
@@ -429,7 +429,7 @@ Public Class Main
         End Using
     End Sub
 
-    Private Sub Button2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Log_Button.Click
+    Private Sub Log_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Log_Button.Click
         Static is_Log_Start As Boolean = False
         If Not is_Log_Start Then
             is_Log_Start = True
@@ -647,7 +647,7 @@ Public Class Main
         gr_Bat_I.Dispose()
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles COMSettings_Button.Click
+    Private Sub COMSettings_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles COMSettings_Button.Click
         COM_Setting.Show()
     End Sub
 
@@ -655,7 +655,7 @@ Public Class Main
     ''' Writes Config.c as the Config_Template resource followed by an Init_GUI_Parameters function
     ''' built from the Settings tab's values, which CreateFrame computes first.
     ''' </summary>
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Config_Button.Click
+    Private Sub Config_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Config_Button.Click
         Dim MSG As String = String.Empty
         Dim Const_Config_Text = My.Resources.Config_Template
         CreateFrame()
@@ -705,9 +705,9 @@ Public Class Main
 
     ''' <summary>
     ''' Blinks red/green every 500 ms until is_port_checking_done. It then either opens the port
-    ''' once and starts Timer1, or reports failure; both branches stop Timer2.
+    ''' once and starts Polling_Timer, or reports failure; both branches stop Detection_Timer.
     ''' </summary>
-    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
+    Private Sub Detection_Timer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Detection_Timer.Tick
         Static is_on As Boolean = False
         If is_port_checking_done Then
             If (is_Port_Detected) Then
@@ -717,15 +717,15 @@ Public Class Main
                 If Not isPortConfigured Then
                     ConfigurePort()
                 End If
-                Timer1.Enabled = True
-                Timer1.Start()
-                Timer2.Stop()
+                Polling_Timer.Enabled = True
+                Polling_Timer.Start()
+                Detection_Timer.Stop()
                 Communication_PicBox.Image = My.Resources.greenImg
             Else
                 Comm_Status_Label.Text = "Failed"
                 COMSettings_Button.Enabled = True
                 Communication_PicBox.Image = My.Resources.redImg
-                Timer2.Stop()
+                Detection_Timer.Stop()
                 MsgBox("Connection Failed !" & vbCrLf & "Please check the connection and Retry ", MsgBoxStyle.OkCancel)
             End If
         Else
@@ -743,7 +743,7 @@ Public Class Main
     ''' Logs the latest good frame each interval; if replies stop, the same values repeat. The scale
     ''' factors must match the plot routines so file and screen agree.
     ''' </summary>
-    Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Logging_Timer.Tick
+    Private Sub Logging_Timer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Logging_Timer.Tick
         Dim Read As String = String.Empty
         Dim voltage As Double
         If Overload_Flag Then

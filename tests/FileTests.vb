@@ -32,7 +32,7 @@ Public Class FileTests
         Dim Values = "16.7" & vbTab & vbTab & "0" & vbTab & vbTab & "13.8" & vbTab & vbTab & "0" & vbCrLf
         Using Line As New SerialLine()
             AnswerDialogs(Choose(Folder))
-            Form.Button1.PerformClick()
+            Form.File_Path_Button.PerformClick()
             Assert.Equal(Folder, Form.File_Path_TextBox.Text)
             Report(Form, Line.Program_Port)
             Pump(Function() Line.Frames.Count = 1)

@@ -55,7 +55,7 @@ Public Class SerialLinkTests
         Assert.False(Form.COMSettings_Button.Enabled)
         ' A reply that arrives in two parts, here for charging on, is read whole.
         Line.Split = 7
-        Form.CheckBox1.Checked = True
+        Form.ChargeCheckBox.Checked = True
         Poll()
         Assert.Equal({"16.9", "5.11", "13.9", "5.12"}, Values())
     End Sub
@@ -66,13 +66,13 @@ Public Class SerialLinkTests
         Form.RadioButton_24v.Checked = True
         Form.Const_I_ComboBox.Text = "10"
         Form.LoadCheckBox.Checked = True
-        Form.CheckBox1.Checked = True
+        Form.ChargeCheckBox.Checked = True
         Assert.Equal("42-0A-00-D2-02-50-02-50-00-02-F0-FF", BitConverter.ToString(Poll(), 0, 12))
         Assert.Equal({"30.2", "10.7", "27.2", "10.7"}, Values())
         Assert.Equal({Green, Green, Green, Green}, Leds())
         ' Charging off with the load on its 3 A limit: the stand-in reports overload and
         ' under-voltage, and no current, which is shown as "0".
-        Form.CheckBox1.Checked = False
+        Form.ChargeCheckBox.Checked = False
         Form.Load_Limit_ComboBox.SelectedIndex = 0
         Assert.Equal("F0-0F", BitConverter.ToString(Poll(), 10, 2))
         Assert.Equal({"30.2", "0", "27.2", "0"}, Values())
@@ -92,7 +92,7 @@ Public Class SerialLinkTests
     Public Sub Plots_ReleaseEachOldImageOnceScrolling()
         Connect()
         ' Polls faster; an interval shorter than a tick's 200 ms would keep DoEvents from returning.
-        Form.Timer1.Interval = 250
+        Form.Polling_Timer.Interval = 250
         Pump(Function() Line.Frames.Count >= 131, 90)
         Dim Old = {Form.Pan_V_PicBox, Form.Pan_I_PicBox, Form.Bat_V_PicBox, Form.Bat_I_PicBox}.Select(Function(Box) Box.Image).ToArray()
         Poll()
@@ -142,10 +142,10 @@ Public Class SerialLinkTests
         Assert.Equal(5, Line.Frames.Count)
         Assert.Equal(1, Answered())
         Assert.True(Form.COMSettings_Button.Enabled)
-        Assert.True(Form.Timer2.Enabled)
-        Assert.False(Form.Timer1.Enabled)
+        Assert.True(Form.Detection_Timer.Enabled)
+        Assert.False(Form.Polling_Timer.Enabled)
         Line.Responder = AddressOf Board.Answer
-        Form.CheckBox1.Checked = True
+        Form.ChargeCheckBox.Checked = True
         Connect()
         Poll()
         Assert.Equal("13.9", Form.BV_Label.Text)

@@ -25,7 +25,7 @@ Public Class StartTests
         Assert.Equal({"5", "14.2", "14.0", "9", "1"}, {Form.Const_I_ComboBox.Text, Form.Const_V_ComboBox.Text,
                      Form.Float_V_ComboBox.Text, Form.Load_Limit_ComboBox.Text, Form.log_interval_ComboBox.Text})
         Assert.Equal(Application.StartupPath, Form.File_Path_TextBox.Text)
-        Assert.True(Form.Timer2.Enabled)
+        Assert.True(Form.Detection_Timer.Enabled)
     End Sub
 
     <Fact>
