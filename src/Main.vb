@@ -214,8 +214,8 @@ Public Class Main
         Dim Bat_Const_Voltages_24 As Array = {592, 594, 596, 598, 600, 602, 604, 605, 609, 611, 613, 616, 618} '24 V
         Dim Bat_V_for_Settings_24 As Array = {"27.2", "27.3", "27.4", "27.5", "27.6", "27.7", "27.8", "27.9", "28.0", "28.1", "28.2", "28.3", "28.4"} '24 V
         ' Example: 5 A sends 100, bytes &H00, &H64.
-        Dim Bat_Const_I_ComboBox_Items As Array = {100, 210, 300, 350} 'values sent in frame for each current setting
-        Dim Bat_Const_I_Send_GUI As Array = {5, 10, 15, 20} 'current items shown in comboBox
+        Dim Bat_Const_Currents As Array = {100, 210, 300, 350} 'values sent in frame for each current setting
+        Dim Bat_I_for_Settings As Array = {5, 10, 15, 20} 'current items shown in comboBox
         Dim index As Integer
         If (is_LOAD_ON = True) Then
             ' The low nibble carries load on/off and the high nibble charging. Load on with
@@ -234,12 +234,12 @@ Public Class Main
         End If
         ' If the text matches no entry, such as one still being typed, index ends one past the end
         ' and the value already set is kept; so is the limit while no list item is selected.
-        For index = 0 To UBound(Bat_Const_I_Send_GUI)
-            If Bat_Const_I_Send_GUI(index).ToString = Const_I_ComboBox.Text Then
+        For index = 0 To UBound(Bat_I_for_Settings)
+            If Bat_I_for_Settings(index).ToString = Const_I_ComboBox.Text Then
                 Exit For
             End If
         Next
-        If index <= UBound(Bat_Const_I_Send_GUI) Then Bat_Const_I = Bat_Const_I_ComboBox_Items(index)
+        If index <= UBound(Bat_I_for_Settings) Then Bat_Const_I = Bat_Const_Currents(index)
         If (RadioButton_12v.Checked = True) Then
             ' Only the low byte is sent; 15 and 240 both fit.
             System_Voltage = 15
