@@ -51,7 +51,6 @@ Public Class Main
     ''' bytes 1 to 13. The two-byte result is left in CRC_buffer(0) and CRC_buffer(1).
     ''' </summary>
     Public Sub CRC_Calculate()
-        Dim MSG As String = String.Empty
         Dim I, j As Int16
         Dim polynomial() As Byte = New Byte(1) {&H80, &H21} '0001000000100001'
         ' 88 steps = 11 payload bytes × 8 bits. The last two register bytes, zero in the outgoing
@@ -101,28 +100,28 @@ Public Class Main
     ''' </summary>
     Private Sub Main_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         RadioButton_12v.Checked = True
-        Const_I_ComboBox.Items.Add(CInt(5))
-        Const_I_ComboBox.Items.Add(CInt(10))
-        Const_I_ComboBox.Items.Add(CInt(15))
-        Const_I_ComboBox.Items.Add(CInt(20))
+        Const_I_ComboBox.Items.Add(5)
+        Const_I_ComboBox.Items.Add(10)
+        Const_I_ComboBox.Items.Add(15)
+        Const_I_ComboBox.Items.Add(20)
         ' Becomes the text "5". CreateFrame matches combo text against its tables, so initial
         ' texts must equal an entry exactly.
         Const_I_ComboBox.Text = 5 'initial value
-        Load_Limit_ComboBox.Items.Add(CInt(3))
-        Load_Limit_ComboBox.Items.Add(CInt(6))
-        Load_Limit_ComboBox.Items.Add(CInt(9))
-        Load_Limit_ComboBox.Items.Add(CInt(12))
+        Load_Limit_ComboBox.Items.Add(3)
+        Load_Limit_ComboBox.Items.Add(6)
+        Load_Limit_ComboBox.Items.Add(9)
+        Load_Limit_ComboBox.Items.Add(12)
         Load_Limit_ComboBox.Text = 9 'initial value
         Pan_V_PicBox.BackColor = Color.Black
         Pan_I_PicBox.BackColor = Color.Black
         Bat_V_PicBox.BackColor = Color.Black
         Bat_I_PicBox.BackColor = Color.Black
 
-        File_Path_TextBox.Text = Application.StartupPath.ToString
-        log_interval_ComboBox.Items.Add(CInt(1))
-        log_interval_ComboBox.Items.Add(CInt(5))
-        log_interval_ComboBox.Items.Add(CInt(10))
-        log_interval_ComboBox.Items.Add(CInt(30))
+        File_Path_TextBox.Text = Application.StartupPath
+        log_interval_ComboBox.Items.Add(1)
+        log_interval_ComboBox.Items.Add(5)
+        log_interval_ComboBox.Items.Add(10)
+        log_interval_ComboBox.Items.Add(30)
         ' Log_Button maps only the texts 1, 5, 10 and 30 to an interval.
         log_interval_ComboBox.Text = 1
         Logging_Timer.Enabled = False
@@ -309,7 +308,6 @@ Public Class Main
         ' Static, so it counts failures across ticks. A reply read without error clears it, so the
         ' third failure in a row stops polling.
         Static count As UInt16
-        Dim MSG As String = String.Empty
         If is_Battery_Charge Then
             Charging_LED_Blink()
         Else
@@ -372,8 +370,8 @@ Public Class Main
             Const_V_ComboBox.Items.Clear()
             Float_V_ComboBox.Items.Clear()
             For index = 0 To Bat_V_for_Settings.Length - 1
-                Const_V_ComboBox.Items.Add(Bat_V_for_Settings(index).ToString)
-                Float_V_ComboBox.Items.Add(Bat_V_for_Settings(index).ToString)
+                Const_V_ComboBox.Items.Add(Bat_V_for_Settings(index))
+                Float_V_ComboBox.Items.Add(Bat_V_for_Settings(index))
             Next
             PV_Label1.Text = " 0"
             PV_Label2.Text = " 5"
@@ -424,7 +422,7 @@ Public Class Main
     Private Sub File_Path_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles File_Path_Button.Click
         Using Browser As New FolderBrowserDialog
             If Browser.ShowDialog = Windows.Forms.DialogResult.OK Then
-                File_Path_TextBox.Text = Browser.SelectedPath.ToString
+                File_Path_TextBox.Text = Browser.SelectedPath
             End If
         End Using
     End Sub
@@ -434,12 +432,10 @@ Public Class Main
         If Not is_Log_Start Then
             is_Log_Start = True
             Log_Button.Text = "Stop Logging"
-            Dim str As String = File_Path_TextBox.Text
-            Dim fileStr As String = "MIDAFEN-00120 Log File"
-            str = str & "\" & fileStr
+            Dim Log_Path As String = File_Path_TextBox.Text & "\MIDAFEN-00120 Log File"
             ' The file name is fixed, and this constructor overwrites any earlier log in the
             ' folder.
-            File_Writer = New StreamWriter(str & ".txt")
+            File_Writer = New StreamWriter(Log_Path & ".txt")
             File_Writer.AutoFlush = True
             File_Writer.Write("Date :  " & DateValue(Now).ToShortDateString & _
                                vbTab & "Time :  " & TimeValue(Now).ToLongTimeString & vbNewLine)
@@ -521,7 +517,6 @@ Public Class Main
         End If
         If x = 260 Then
             is_refresh = True
-            x = 260
         Else
             x = x + 2
         End If
@@ -556,7 +551,6 @@ Public Class Main
         End If
         If x = 260 Then
             is_refresh = True
-            x = 260
         Else
             x = x + 2
         End If
@@ -594,7 +588,6 @@ Public Class Main
         End If
         If x = 260 Then
             is_refresh = True
-            x = 260
         Else
             x = x + 2
         End If
@@ -629,7 +622,6 @@ Public Class Main
         End If
         If x = 260 Then
             is_refresh = True
-            x = 260
         Else
             x = x + 2
         End If
@@ -656,7 +648,7 @@ Public Class Main
     ''' built from the Settings tab's values, which CreateFrame computes first.
     ''' </summary>
     Private Sub Config_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Config_Button.Click
-        Dim MSG As String = String.Empty
+        Dim Config_Path As String = String.Empty
         Dim Const_Config_Text = My.Resources.Config_Template
         CreateFrame()
         ' Ends in #endif, so the result is valid C only if the template leaves an #if open.
@@ -679,26 +671,25 @@ Public Class Main
             Is_prv_configfile_exist = False
             Using Browser As New FolderBrowserDialog
                 If Browser.ShowDialog = Windows.Forms.DialogResult.OK Then
-                    MSG = Browser.SelectedPath.ToString
+                    Config_Path = Browser.SelectedPath
                 Else
                     Exit Sub
                 End If
             End Using
-            Dim fileStr As String = "Config"
-            MSG = MSG & "\" & fileStr
-            If File.Exists(MSG & ".c") Then
+            Config_Path = Config_Path & "\Config"
+            If File.Exists(Config_Path & ".c") Then
                 Is_prv_configfile_exist = True
                 Option_Ok = MsgBox("There is one file named Config in this folder" & vbNewLine & "Do you want to replace ?", MsgBoxStyle.OkCancel, "Warning !")
             End If
             If (Option_Ok = MsgBoxResult.Ok) And Is_prv_configfile_exist Then
-                File.Delete(MSG & ".c")
+                File.Delete(Config_Path & ".c")
                 Exit Do
             End If
         Loop While (Option_Ok = MsgBoxResult.Cancel) And Is_prv_configfile_exist
         config_status_label.Visible = True
         ' When replacing, the file was deleted just before, so AppendText starts a new file.
-        Writer = File.AppendText(MSG & ".c")
-        Writer.Write(Const_Config_Text.ToString())
+        Writer = File.AppendText(Config_Path & ".c")
+        Writer.Write(Const_Config_Text)
         Writer.Write(Init_GUI_Parameters)
         Writer.Close()
     End Sub
@@ -811,9 +802,8 @@ Public Class Main
     Private Sub SourceText_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SourceText.Click
         ' Uses the working directory, which can differ from the Application.StartupPath used for
         ' the log path.
-        Dim Dr As String = Environment.CurrentDirectory()
-        Dr = Dr & "\MIDAFEN-00120_Firmware"
-        Process.Start("explorer.exe", """" & Dr & """")
+        Dim Firmware_Folder As String = Environment.CurrentDirectory() & "\MIDAFEN-00120_Firmware"
+        Process.Start("explorer.exe", """" & Firmware_Folder & """")
 
     End Sub
 End Class
