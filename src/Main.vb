@@ -1,7 +1,6 @@
 Imports System.IO
 Imports System.IO.Ports
 Public Class Main
-    Dim myPort As New SerialPort()
     ''' <summary>
     ''' Public so they can be set from outside this form. Detection_Timer_Tick polls them.
     ''' </summary>
@@ -17,13 +16,10 @@ Public Class Main
     Dim bmBV As New System.Drawing.Bitmap(280, 160)
     Dim bmBI As New System.Drawing.Bitmap(280, 140)
     Dim File_Writer As StreamWriter
-    Dim is_lOG As Boolean = False 'to show whether logging is started or not
     Dim Panel_Voltage As UInt16
     Dim Panel_Current As UInt16
     Dim Battery_Voltage As UInt16
     Dim Battery_Current As UInt16
-    Dim Board_Status As UInt16
-    Dim Board_CRC As UInt16
     Dim Battery_Under_Voltage_Flag As Boolean = False 'If its true then battery is under voltage
     Dim Overload_Flag As Boolean = False
     Dim Bat_Const_I As UInt16
@@ -32,10 +28,8 @@ Public Class Main
     Dim Load_I_Limit As UInt16
     Dim System_Voltage As UInt16
     Dim GUI_Commands As UInt16
-    Dim GUI_CRC As UInt16
     Dim is_LOAD_ON As Boolean = False
     Dim is_Battery_Charge As Boolean = False
-    Dim count As Int16 = 0
     Dim isPortConfigured As Boolean = False
     ''' <summary>
     ''' A bound of 14 gives 15 bytes, indices 0 to 14, one whole frame in either direction.
@@ -270,7 +264,6 @@ Public Class Main
             Next
             If index <= UBound(Bat_V_for_Settings_24) Then Float_V = Bat_Const_Voltages_24(index)
         End If
-        GUI_CRC = 0
         Frame_To_Send(0) = &H42
         Frame_To_Send(1) = 10
         Frame_To_Send(2) = ((Bat_Const_I >> 8) And &HFF)
@@ -452,14 +445,12 @@ Public Class Main
             ElseIf (log_interval_ComboBox.Text = "30") Then
                 Logging_Timer.Interval = 30000
             End If
-            is_lOG = True
             Logging_Timer.Enabled = True
         Else
             Log_Button.Text = "Start Logging"
             is_Log_Start = False
             Logging_Timer.Enabled = False
             Logging_Timer.Stop()
-            is_lOG = False
             ' AutoFlush has put each line on the disk as it was written, so closing the window
             ' while logging loses none.
             File_Writer.Close()
